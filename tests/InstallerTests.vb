@@ -47,9 +47,7 @@ Public Class InstallerTests
             Assert.Equal("Ready to update", form.Controls("Label4").Text)
             Assert.Equal(ReadyToUpdate, Scratch.Enabled(form))
         End Using
-        For Each name In {"apc.jar", "apc.json"}
-            Assert.Equal(File.ReadAllText(name), File.ReadAllText(Path.Combine(scratch.Minecraft, "versions", "apc", name)))
-        Next
+        scratch.AssertApcInstalled()
         Dim launchers = Directory.GetFiles(scratch.Minecraft, "*.exe").Select(Function(p) Path.GetFileName(p))
         Assert.Equal(If(launcher Is Nothing, {}, {launcher}), launchers)
         Assert.False(File.Exists(scratch.LauncherLog))
@@ -59,8 +57,7 @@ Public Class InstallerTests
     Sub InstallThenLaunchEndsTheInstaller()
         Dim scratch As New Scratch()
         scratch.RunInstallerAndClick("Install Priraria")
-        Assert.True(File.Exists(Path.Combine(scratch.Minecraft, "versions", "apc", "apc.jar")))
-        Assert.True(File.Exists(Path.Combine(scratch.Minecraft, "versions", "apc", "apc.json")))
+        scratch.AssertApcInstalled()
         Dim started = Path.Combine(scratch.Minecraft, "titan.exe")
         Assert.Equal({"titan.exe started from " & started}, File.ReadAllLines(scratch.LauncherLog))
         Assert.Empty(Directory.GetFiles(scratch.Work))
@@ -77,8 +74,7 @@ Public Class InstallerTests
                 Assert.Equal("Ready to update", form.Controls("Label4").Text)
             End Using
             Assert.Equal(version = "apc", Directory.Exists(old))
-            Assert.Equal(File.ReadAllText("apc.jar"), File.ReadAllText(Path.Combine(scratch.Minecraft, "versions", "apc", "apc.jar")))
-            Assert.Equal(File.ReadAllText("apc.json"), File.ReadAllText(Path.Combine(scratch.Minecraft, "versions", "apc", "apc.json")))
+            scratch.AssertApcInstalled()
         Next
     End Sub
 

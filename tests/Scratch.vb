@@ -43,6 +43,13 @@ Public Class Scratch
         Return folder
     End Function
 
+    ''' <summary>Asserts that versions\apc holds the mod's two files as the setup files carry them.</summary>
+    Public Sub AssertApcInstalled()
+        For Each name In {"apc.jar", "apc.json"}
+            Assert.Equal(File.ReadAllText(Path.Combine(Stubs, name)), File.ReadAllText(Path.Combine(Minecraft, "versions", "apc", name)))
+        Next
+    End Sub
+
     Public ReadOnly Property LauncherLog As String
         Get
             Return Path.Combine(Path.GetDirectoryName(Minecraft), "launchers.log")
