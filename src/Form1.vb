@@ -16,7 +16,7 @@ Public Class Form1
         If RadioButton3.Checked = True Then
             MsgBox("No launcher will be installed", vbInformation)
         End If
-        MkDir(targetDir.FullName & "\.minecraft\versions\apc")
+        System.IO.Directory.CreateDirectory(targetDir.FullName & "\.minecraft\versions\apc")
         FileCopy("apc.jar", targetDir.FullName & "\.minecraft\versions\apc\apc.jar")
         FileCopy("apc.json", targetDir.FullName & "\.minecraft\versions\apc\apc.json")
         If RadioButton1.Checked = True Then
@@ -131,21 +131,19 @@ Public Class Form1
         If System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\apc\apc.jar") = True And System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\apc\apc.json") Then
             System.IO.File.Delete(targetDir.FullName & "\.minecraft\versions\apc\apc.jar")
             System.IO.File.Delete(targetDir.FullName & "\.minecraft\versions\apc\apc.json")
-            ' RmDir only removes an empty folder, so any file in versions\apc besides the two
-            ' deleted above makes this call throw.
-            RmDir(targetDir.FullName & "\.minecraft\versions\apc")
+            ' The folder goes with whatever else the game left in it, such as its natives, so it
+            ' can be created fresh below.
+            System.IO.Directory.Delete(targetDir.FullName & "\.minecraft\versions\apc", True)
         ElseIf System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\2infa\2infa.jar") = True And System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\2infa\2infa.json") Then
             System.IO.File.Delete(targetDir.FullName & "\.minecraft\versions\2infa\2infa.jar")
             System.IO.File.Delete(targetDir.FullName & "\.minecraft\versions\2infa\2infa.json")
-            RmDir(targetDir.FullName & "\.minecraft\versions\2infa")
+            System.IO.Directory.Delete(targetDir.FullName & "\.minecraft\versions\2infa", True)
         End If
-        ' The apc folder was just removed or never existed on these paths, so MkDir and the copies
-        ' below can create it fresh.
-        MkDir(targetDir.FullName & "\.minecraft\versions\apc")
-        ' File.Copy without an overwrite flag throws if the target exists. The deletes above clear
-        ' it for the apc case.
-        System.IO.File.Copy("apc.jar", targetDir.FullName & "\.minecraft\versions\apc\apc.jar")
-        System.IO.File.Copy("apc.json", targetDir.FullName & "\.minecraft\versions\apc\apc.json")
+        ' On the 2infa path versions\apc may still be there from an earlier, partial install, so
+        ' the folder is reused if it exists and the copies overwrite what it holds.
+        System.IO.Directory.CreateDirectory(targetDir.FullName & "\.minecraft\versions\apc")
+        System.IO.File.Copy("apc.jar", targetDir.FullName & "\.minecraft\versions\apc\apc.jar", True)
+        System.IO.File.Copy("apc.json", targetDir.FullName & "\.minecraft\versions\apc\apc.json", True)
         MsgBox("Update finished", vbInformation)
         If System.IO.File.Exists("titan.exe") And System.IO.File.Exists("shiginima.exe") And System.IO.File.Exists("apc.jar") And System.IO.File.Exists("apc.json") Then
             If System.IO.File.Exists(targetDir.FullName & "\.minecraft\assets\indexes\1.8.json") Then
@@ -270,11 +268,11 @@ Public Class Form1
         If System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\apc\apc.jar") = True And System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\apc\apc.json") Then
             System.IO.File.Delete(targetDir.FullName & "\.minecraft\versions\apc\apc.jar")
             System.IO.File.Delete(targetDir.FullName & "\.minecraft\versions\apc\apc.json")
-            RmDir(targetDir.FullName & "\.minecraft\versions\apc")
+            System.IO.Directory.Delete(targetDir.FullName & "\.minecraft\versions\apc", True)
         ElseIf System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\2infa\2infa.jar") = True And System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\2infa\2infa.json") Then
             System.IO.File.Delete(targetDir.FullName & "\.minecraft\versions\2infa\2infa.jar")
             System.IO.File.Delete(targetDir.FullName & "\.minecraft\versions\2infa\2infa.json")
-            RmDir(targetDir.FullName & "\.minecraft\versions\2infa")
+            System.IO.Directory.Delete(targetDir.FullName & "\.minecraft\versions\2infa", True)
         End If
         ' The status check runs again so the controls match whatever remains on disk after the
         ' removal.

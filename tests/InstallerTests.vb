@@ -36,8 +36,10 @@ Public Class InstallerTests
     <InlineData("RadioButton1", "titan.exe")>
     <InlineData("RadioButton2", "shiginima.exe")>
     <InlineData("RadioButton3", Nothing)>
-    Sub InstallWithEachLauncherOption(choice As String, launcher As String)
+    <InlineData("RadioButton1", "titan.exe", "apc.json")>
+    Sub InstallWithEachLauncherOption(choice As String, launcher As String, Optional leftOver As String = Nothing)
         Dim scratch As New Scratch()
+        If leftOver IsNot Nothing Then scratch.LeftInApc(leftOver)
         Using form As New Form1()
             Show(form)
             DirectCast(form.Controls(choice), RadioButton).Checked = True
@@ -68,6 +70,7 @@ Public Class InstallerTests
         For Each version In {"apc", "2infa"}
             Dim scratch As New Scratch()
             Dim old = scratch.Installed(version)
+            If version = "2infa" Then scratch.LeftInApc("apc.json")
             Using form As New Form1()
                 Show(form)
                 Assert.Equal({"Update finished"}, Scratch.Click(form, "Button2"))

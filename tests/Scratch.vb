@@ -35,13 +35,19 @@ Public Class Scratch
         File.Copy(Path.Combine(Stubs, "appdata", ".minecraft", "assets", "indexes", "1.8.json"), Path.Combine(indexes, "1.8.json"))
     End Sub
 
-    ''' <summary>Writes a version's jar and json as an earlier install left them.</summary>
+    ''' <summary>Writes a version's jar and json as an earlier install left them, with the natives the game lays there.</summary>
     Public Function Installed(version As String) As String
         Dim folder = Directory.CreateDirectory(Path.Combine(Minecraft, "versions", version)).FullName
+        File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(folder, version & "-natives")).FullName, "lwjgl.so"), "")
         File.WriteAllText(Path.Combine(folder, version & ".jar"), "old")
         File.WriteAllText(Path.Combine(folder, version & ".json"), "old")
         Return folder
     End Function
+
+    ''' <summary>Writes one file into versions\apc as a partial earlier install left it.</summary>
+    Public Sub LeftInApc(name As String)
+        File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(Minecraft, "versions", "apc")).FullName, name), "old")
+    End Sub
 
     ''' <summary>Asserts that versions\apc holds the mod's two files as the setup files carry them.</summary>
     Public Sub AssertApcInstalled()
