@@ -7,7 +7,6 @@ Public Class Form1
     ''' </summary>
     Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
-        Dim sourceDir As New System.IO.DirectoryInfo(System.Environment.CurrentDirectory)
         ' If APPDATA is not set, GetEnvironmentVariable returns Nothing and the DirectoryInfo
         ' constructor throws ArgumentNullException.
         Dim targetDir As New System.IO.DirectoryInfo(Environment.GetEnvironmentVariable("appdata"))
@@ -126,7 +125,6 @@ Public Class Form1
     ''' apc one.
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim sourceDir As New System.IO.DirectoryInfo(System.Environment.CurrentDirectory)
         Dim targetDir As New System.IO.DirectoryInfo(Environment.GetEnvironmentVariable("appdata"))
         If System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\apc\apc.jar") = True And System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\apc\apc.json") Then
             System.IO.File.Delete(targetDir.FullName & "\.minecraft\versions\apc\apc.jar")
@@ -263,7 +261,6 @@ Public Class Form1
     ''' were present, the status check below still finds 2infa and stays in "Ready to update".
     ''' </summary>
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        Dim sourceDir As New System.IO.DirectoryInfo(System.Environment.CurrentDirectory)
         Dim targetDir As New System.IO.DirectoryInfo(Environment.GetEnvironmentVariable("appdata"))
         If System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\apc\apc.jar") = True And System.IO.File.Exists(targetDir.FullName & "\.minecraft\versions\apc\apc.json") Then
             System.IO.File.Delete(targetDir.FullName & "\.minecraft\versions\apc\apc.jar")
